@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents mchat, gchat, jchat As System.Windows.Forms.Label
+    Friend WithEvents mchat As System.Windows.Forms.Label
     ''' <summary>
     ''' cVal is the amount each held card adds to its holder's round score.
     ''' </summary>
