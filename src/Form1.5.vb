@@ -182,15 +182,15 @@ Partial Public Class Form1
 
             ' currentplayer -1 means the hand is over and must be scored.
             If currentplayer = -1 Then scorehands()
+
+            ' Computer seats keep playing until the turn comes back to the human (0) or the hand ends
+            ' (-1).
+            Do While currentplayer > 0
+                computerplays()
+                If currentplayer = -1 Then scorehands()
+
+            Loop
         End If
-
-        ' Computer seats keep playing until the turn comes back to the human (0) or the hand ends
-        ' (-1).
-        Do While currentplayer > 0
-            computerplays()
-            If currentplayer = -1 Then scorehands()
-
-        Loop
 
     End Sub
 
@@ -721,10 +721,10 @@ Partial Public Class Form1
 
                     If direction = 0 Then
                         direction = 1
-                        DirectionBox.Image = ImageList2.Images(195)
+                        DirectionBox.Image = ImageList2.Images(196)
                     Else
                         direction = 0
-                        DirectionBox.Image = ImageList2.Images(196)
+                        DirectionBox.Image = ImageList2.Images(195)
 
                     End If
 

@@ -422,14 +422,14 @@ Partial Public Class Form1
                 scorehands()
             End If
 
-        End If
+            ' Computer turns run until the turn reaches seat 0 or the game ends. If seat 0 is out,
+            ' whosnext never lands on it, so this keeps going until currentplayer is -1.
+            Do While currentplayer > 0
+                computerplays()
+                If currentplayer = -1 Then scorehands()
+            Loop
 
-        ' Computer turns run until the turn reaches seat 0 or the game ends. If seat 0 is out,
-        ' whosnext never lands on it, so this keeps going until currentplayer is -1.
-        Do While currentplayer > 0
-            computerplays()
-            If currentplayer = -1 Then scorehands()
-        Loop
+        End If
 
     End Sub
 
