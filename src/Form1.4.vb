@@ -379,9 +379,9 @@ Partial Public Class Form1
             hands(8, x + 104) = 156 + x
         Next x
 
-        x = 111
+        x = 112
         If MenuRALREDORCards.Checked = True Then
-            For y = 104 To 154
+            For y = 104 To 155
                 hands(8, x) = y
                 x = x + 1
             Next y
@@ -464,10 +464,9 @@ Partial Public Class Form1
         Dim x, y, z As Integer
         totalcards(8) = 0
 
-        totalcards(7) = 1
-        ' totalcards(7) was just set to 1, so this reads slot 0. That card stays face up as the
-        ' only discard. If the pile is empty, z is -1.
+        ' This reads the top discard. That card stays face up as the only discard.
         z = hands(7, totalcards(7) - 1)
+        totalcards(7) = 1
         For x = 0 To 250
             If hands(7, x) > -1 Then
                 ' Cards are compared by ID, and IDs are unique, so only the kept card is left out
