@@ -30,7 +30,7 @@ Public Class PlayTests
             g.Watch = Sub()
                           If Not clicked AndAlso CInt(g("currentplayer")) = 1 AndAlso CInt(g("flying")) = 1 Then
                               clicked = True
-                              g.Click("P1_DoubleClick")
+                              g.Main.BeginInvoke(Sub() g.Click("P1_DoubleClick"))
                           End If
                       End Sub
             g.Click("P2_DoubleClick")
