@@ -279,8 +279,8 @@ Partial Public Class Form1
             If PlayersIn(currentplayer) > 0 Then
 
                 ab = 0
-                ' Only the first playable card is played; once ab is 1, later playable cards are
-                ' passed over. The loop bound is fixed when the loop starts.
+                ' Only the first playable card is played, and the loop ends there, since the play
+                ' may end the hand (currentplayer -1).
                 For ad = 0 To totalcards(currentplayer) - 1
 
                     '1 check for playable cards
@@ -289,6 +289,7 @@ Partial Public Class Form1
                             If ab = 0 Then
                                 movecard(currentplayer, ad, 7, totalcards(7), 1)
                                 ab = 1
+                                Exit For
                             End If
                         End If
                     End If

@@ -169,11 +169,13 @@ Partial Public Class Form1
         ' lifted off so it can go back on top after the dumped cards.
         oldc = hands(7, totalcards(7) - 1)
         totalcards(7) -= 1
+        hands(7, totalcards(7)) = -1
         color = deck(id).cColor
         i = 0
         ' i only advances past cards of another colour. After a move, the same slot is checked
-        ' again. The scan stops at the first -1 slot.
-        Do While i > -1
+        ' again. The scan stops at the first -1 slot, or once a move has emptied the hand and so
+        ' ended it (currentplayer -1).
+        Do While i > -1 And currentplayer > -1
             If hands(currentplayer, i) > -1 Then
                 If deck(hands(currentplayer, i)).cColor = color Then
                     movecard(currentplayer, i, 7, totalcards(7), 0)

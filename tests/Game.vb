@@ -44,7 +44,8 @@ Public Class Game
         Try
             Return GetType(cybeTor.Form1).GetMethod(name, Members).Invoke(Main, args)
         Catch ex As TargetInvocationException
-            Throw ex.InnerException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+            Return Nothing
         End Try
     End Function
 

@@ -169,4 +169,16 @@ Public Class RuleTests
             Assert.Equal(0, g("currentplayer"))
         End Using
     End Sub
+
+    ''' <summary>An X dumps its player's cards of its colour under it; dumping the last ones ends the hand.</summary>
+    <Fact> Public Sub AnXThatDumpsTheLastCardsEndsTheHand()
+        Using g As New Game
+            g.Table(2, {25}, {13}, {164, 3, 5})
+            g("currentplayer") = 1
+            g.Run("computerplays")
+            Assert.Equal({2, 3, 5, 164}, g.Row(7))
+            Assert.Equal(-1, g("currentplayer"))
+            Assert.Equal(1, g("lastplayer"))
+        End Using
+    End Sub
 End Class
