@@ -162,6 +162,7 @@ Partial Public Class Form1
 
                 ' Hands the turn back to attacker1 without calling whosnext.
                 Case 5
+                    affected = 0
                     currentplayer = attacker1
 
 
@@ -740,6 +741,7 @@ Partial Public Class Form1
                             aids(1)
 
                         Case 5
+                            affected = 0
                             glas_reveal(attacker1)
                             currentplayer = attacker1
 

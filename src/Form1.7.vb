@@ -332,6 +332,7 @@ Partial Public Class Form1
                         Case 5 'assassin
 
                             ' whosnext below then moves on from attacker1.
+                            affected = 0
                             currentplayer = attacker1
                             glas_reveal(attacker2)
 

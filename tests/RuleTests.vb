@@ -181,4 +181,36 @@ Public Class RuleTests
             Assert.Equal(1, g("lastplayer"))
         End Using
     End Sub
+
+    ''' <summary>
+    ''' A player who draws instead of answering a computer's Glasnost gives the turn back to it, and
+    ''' the turn comes back to the player with nothing pending.
+    ''' </summary>
+    <Fact> Public Sub AGlasnostLeftUnansweredEnds()
+        Using g As New Game
+            g.Table(2, {25, 26, 27}, {189, 13}, {186, 34}, {36})
+            g("currentplayer") = 1
+            g.Run("computerplays")
+            Assert.Equal(0, g("currentplayer"))
+            Dim deadline = Date.Now.AddSeconds(5)
+            g("gamedelayer") = 1
+            g.Watch = Sub() If Date.Now > deadline Then g("currentplayer") = -2
+            g.Click("DRAW_DoubleClick")
+            Assert.Equal(0, g("currentplayer"))
+            Assert.Equal(0, g("affected"))
+            Assert.Equal({189, 13}, g.Row(0))
+        End Using
+    End Sub
+
+    ''' <summary>A Glasnost answered with Fucker ends there: the player may draw again.</summary>
+    <Fact> Public Sub AGlasnostAnsweredWithFuckerEnds()
+        Using g As New Game
+            g.Table(2, {25, 26, 27}, {186, 13, 15}, {188, 34, 36})
+            g.Choose("Grigorian")
+            g.Click("P1_DoubleClick")
+            Assert.Equal({2, 186, 188}, g.Row(7))
+            g.Click("DRAW_DoubleClick")
+            Assert.Equal(3, g.Count(0))
+        End Using
+    End Sub
 End Class
