@@ -239,12 +239,12 @@ Partial Public Class Form1
         x = Rnd() * 2
         Select Case x
             Case 1
-                dCINTP1x = dCINTP2x - dCINTP2x - dCINTP2x
+                dCINTP2x = dCINTP2x - dCINTP2x - dCINTP2x
         End Select
         x = Rnd() * 2
         Select Case x
             Case 1
-                dCINTP1x = dCINTP2y - dCINTP2y - dCINTP2y
+                dCINTP2y = dCINTP2y - dCINTP2y - dCINTP2y
         End Select
         For x = 1 To 150
             P1.Left += dCINTP1x

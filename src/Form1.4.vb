@@ -408,10 +408,11 @@ Partial Public Class Form1
             Next y
         End If
         If MenuUnoLaunch.Checked = True Then
-            hands(8, 163) = 179
-            hands(8, 162) = 178
-            hands(8, 161) = 177
-            hands(8, 160) = 176
+            hands(8, x + 3) = 179
+            hands(8, x + 2) = 178
+            hands(8, x + 1) = 177
+            hands(8, x) = 176
+            x = x + 4
         End If
         ' The draw-pile count is taken from x, the slot after the last one filled above.
         totalcards(8) = x

@@ -402,6 +402,7 @@ Partial Public Class Form1
         If hands(fromwho, frompos) = -1 Then
             compresshands(fromwho)
             frompos = totalcards(fromwho) - 1
+            discarded = hands(fromwho, frompos)
             MsgBox("Error: I'm trying to move a blank card! So i'm gonna pick one even if it doesnt fit..")
 
         End If
@@ -1013,6 +1014,7 @@ Partial Public Class Form1
                         Beep()
 
                         For x = 1 To y
+                            If totalcards(8) < 1 Then recycle_deck()
                             If totalcards(8) > 0 Then movecard(8, totalcards(8) - 1, who, totalcards(who), 0)
                             cnt += 1
 
@@ -1029,6 +1031,7 @@ Partial Public Class Form1
 
                 For a = 1 To howmany
 
+                    If totalcards(8) < 1 Then recycle_deck()
                     If totalcards(8) > 0 Then movecard(8, totalcards(8) - 1, who, totalcards(who), 0)
                     cnt += 1
 

@@ -242,7 +242,7 @@ Partial Public Class Form1
 
     Private Sub MenuItem3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         Dim i As Integer
-        i = CInt(InputBox("Player Number", "Report", "1"))
+        Try : i = CInt(InputBox("Player Number", "Report", "1")) : Catch ex As Exception : Exit Sub : End Try
         Debug_Deck(i)
 
     End Sub
@@ -250,13 +250,16 @@ Partial Public Class Form1
     Private Sub MenuCheat_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuCheat.Click
         Dim who, card, y As Integer
         Try : currentcolor = CChar(InputBox("Co", "", "")) : Catch ex As Exception : End Try
-        who = CInt(InputBox("WHO", "", ""))
-        card = CInt(InputBox("CARD", "", ""))
-        hands(who, 1) = card
+        Try
+            who = CInt(InputBox("WHO", "", ""))
+            card = CInt(InputBox("CARD", "", ""))
+            hands(who, 1) = card
 
-        who = CInt(InputBox("WHO", "", ""))
-        y = CInt(InputBox("SCORE", "", ""))
-        Scores(who) = y
+            who = CInt(InputBox("WHO", "", ""))
+            y = CInt(InputBox("SCORE", "", ""))
+            Scores(who) = y
+        Catch ex As Exception
+        End Try
     End Sub
 
     Private Sub MenuScores_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuScores.Click

@@ -458,6 +458,7 @@ Partial Public Class Form1
             Dim madward As New Form2
             madward.ShowDialog()
             currentcolor = madward.color
+            madward.Dispose()
         Else
             ' Only a cColor of exactly "Red", "Yellow", "Green" or "Blue" is counted. Every
             ' position up to totalcards must hold a card id, since the id indexes deck.
@@ -474,12 +475,13 @@ Partial Public Class Form1
                     bcount = bcount + 1
                 End If
             Next
-            ' When all counts are equal, including an empty hand, the colour stays "G".
+            ' The colour held most is picked. When all counts are equal, including an empty hand,
+            ' the colour stays "G".
             currentcolor = "G"
             If rcount > gcount Then currentcolor = "R"
-            If ycount > rcount Then currentcolor = "Y"
-            If bcount > ycount Then currentcolor = "B"
-            If gcount > bcount Then currentcolor = "G"
+            If ycount > rcount And ycount > gcount Then currentcolor = "Y"
+            If bcount > ycount And bcount > rcount And bcount > gcount Then currentcolor = "B"
+            If gcount > bcount And gcount > ycount And gcount > rcount Then currentcolor = "G"
         End If
 
         If movebackflag = 1 Then currentplayer = -1
@@ -634,7 +636,7 @@ Partial Public Class Form1
         If searchid(nextplayer, 189) > -1 Then cd = 2
 
         If affected = 7 And cd <> 2 Then
-            ab = CType(drawcount / 2, Integer)
+            ab = drawcount \ 2
             ' lastplayer takes the larger half: drawcount 5 gives ab 2 and bc 3, drawcount 6 gives
             ' 3 and 3.
             If ab + ab <> drawcount Then bc = ab + 1 Else bc = ab
@@ -645,7 +647,7 @@ Partial Public Class Form1
         End If
 
         If affected = 9 Then 'MoM
-            ab = CType(drawcount / 2, Integer)
+            ab = drawcount \ 2
             If ab + ab <> drawcount Then bc = ab + 1 Else bc = ab
             drawcard(lastplayer, bc, 0)
             drawcard(currentplayer, ab, 0)
@@ -744,9 +746,10 @@ Partial Public Class Form1
                     Next
                     madseldialog.Text = "Mutual Assured Destruction"
                     madseldialog.Button1.Text = "Kill Them!"
-                    madseldialog.ListBox1.SelectedItem = 1
+                    madseldialog.ListBox1.SelectedIndex = 0
                     madseldialog.ShowDialog()
                     holder = CType(madseldialog.ListBox1.SelectedItem, String)
+                    madseldialog.Dispose()
                 Else
                     ' Computers target the active opponent with the most cards, and ties go to the
                     ' lower seat. bc stays 0 when seat 0 has the most or no opponent holds a card,

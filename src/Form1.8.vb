@@ -22,7 +22,7 @@ Partial Public Class Form1
             Next fucked
             Mychangehand.Text = "Hand Switcher"
             Mychangehand.Button1.Text = "Steal Dem Cards"
-            Mychangehand.ListBox1.SelectedItem = 1
+            Mychangehand.ListBox1.SelectedIndex = 0
 
             Mychangehand.ShowDialog()
             response = CStr(Mychangehand.ListBox1.SelectedItem)
@@ -49,8 +49,8 @@ Partial Public Class Form1
             changewho = 0
             For fucked = 0 To 6
                 ' A computer targets the opponent with the fewest cards. The comparison is strict,
-                ' so ties go to the lowest seat. Any nonzero PlayersIn value counts as still in.
-                If PlayersIn(fucked) Then If currentplayer <> fucked Then If totalcards(fucked) < toocard Then toocard = totalcards(fucked) : changewho = fucked
+                ' so ties go to the lowest seat. Only a PlayersIn value above 1 counts as still in.
+                If PlayersIn(fucked) > 1 Then If currentplayer <> fucked Then If totalcards(fucked) < toocard Then toocard = totalcards(fucked) : changewho = fucked
             Next
             If changewho = 0 Then
                 response = playername
@@ -204,7 +204,7 @@ Partial Public Class Form1
             Next player
             Myglassess.Text = "Vissions"
             Myglassess.Button1.Text = "Reveal"
-            Myglassess.ListBox1.SelectedItem = 1
+            Myglassess.ListBox1.SelectedIndex = 0
 
             Myglassess.ShowDialog()
             response = CStr(Myglassess.ListBox1.SelectedItem)
@@ -239,17 +239,17 @@ Partial Public Class Form1
         End If
         Select Case currentplayer
             Case 1
-                chat("gchat", "I'm watching you " & computers(winner))
+                chat("gchat", "I'm watching you " & response)
             Case 2
-                chat("dchat", "Reveal your secrets " & computers(winner))
+                chat("dchat", "Reveal your secrets " & response)
             Case 3
-                chat("mchat", "Show me the money " & computers(winner))
+                chat("mchat", "Show me the money " & response)
             Case 4
-                chat("ochat", "My trigger finger is pointed at you " & computers(winner))
+                chat("ochat", "My trigger finger is pointed at you " & response)
             Case 5
-                chat("fchat", "Show me yours " & computers(winner) & ", I wont show mine")
+                chat("fchat", "Show me yours " & response & ", I wont show mine")
             Case 6
-                chat("jchat", "Spread em " & computers(winner))
+                chat("jchat", "Spread em " & response)
         End Select
 
         ' Holding 188, 189 or 185 blocks the reveal. None of these cards is discarded here.

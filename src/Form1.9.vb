@@ -376,11 +376,14 @@ Partial Public Class Form1
                 ' Every non-empty slot must be taken by exactly one pass, so temp has to equal
                 ' the card count. For a hand of 7 cards, the passes together must append
                 ' exactly 7 entries. A card that no pass matches, or one taken twice, leaves
-                ' the two unequal. Then hands is not rewritten from TempHand and the sub
-                ' returns.
+                ' the two unequal. Then hands is not rewritten from TempHand, 188 and 189 go
+                ' back into the empty slots their passes left, and the sub returns.
                 If temp <> totalcards(who) Then
                     MsgBox("WARNING: AI 'Marlow/Compass' Failed.. AI Aborted")
                     System.Diagnostics.Debug.WriteLine(hands(who, count) & "   /    " & TempHand(count))
+                    For count = 0 To temp - 1
+                        If TempHand(count) = 188 Or TempHand(count) = 189 Then hands(who, searchid(who, -1)) = TempHand(count)
+                    Next
                     Exit Sub
                 End If
                 ' Only the first totalcards(who) slots are rewritten, since after the check
@@ -756,11 +759,15 @@ Partial Public Class Form1
 
 
                 ' Same rule as in cases 1 and 2. Here a mismatch writes every slot pair to the
-                ' debug output and skips the copy back, and the sub still ends normally.
+                ' debug output, skips the copy back and puts 188 and 189 back, and the sub still
+                ' ends normally.
                 If temp <> totalcards(who) Then
                     MsgBox("WARNING: AI 'Thornby/Glitch' Failed.. AI Aborted")
                     For count = 0 To totalcards(who)
                         System.Diagnostics.Debug.WriteLine(hands(who, count) & "   /    " & TempHand(count))
+                    Next
+                    For count = 0 To temp - 1
+                        If TempHand(count) = 188 Or TempHand(count) = 189 Then hands(who, searchid(who, -1)) = TempHand(count)
                     Next
                 Else
                     For count = 0 To totalcards(who) - 1

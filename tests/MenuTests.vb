@@ -61,7 +61,6 @@ Public Class MenuTests
             Dim marks = Function() String.Join("", {"MenuStdUno", "MenuRALREDORCards", "MenuUnoLaunch", "MenuStack4", "MenuStack2", "MenuNoMad", "MenuSwitcher", "MenuDumpCards"}.Select(Function(m) If(CType(g(m), MenuItem).Checked, "1", "0")))
             Dim deal = Function()
                            g.Run("add_cards")
-                           g.Run("compresshands", 8)
                            Return g.Row(8).OrderBy(Function(id) id).ToArray()
                        End Function
             Dim standard = Enumerable.Range(0, 104).Concat(Enumerable.Range(156, 8))
@@ -93,6 +92,9 @@ Public Class MenuTests
             g.Click("MenuNoMad_Click")
             g.Click("MenuStack2_Click")
             Assert.Equal("01010000", marks())
+            g.Click("MenuUnoLaunch_Click")
+            Assert.Equal("01110011", marks())
+            Assert.Equal(Enumerable.Range(0, 191), deal())
         End Using
     End Sub
 

@@ -132,6 +132,27 @@ Public Class RuleTests
             Assert.Equal({160}, g.Row(7))
             Assert.Equal(0, g("drawcount"))
             Assert.Equal(0, g("currentplayer"))
+
+            g.Table(22, {25}, {13}, {156, 1, 3, 4, 5, 15})
+            g("currentplayer") = 1
+            g.Run("computerplays")
+            Assert.Equal({22, 156}, g.Row(7))
+            Assert.Equal("R"c, g("currentcolor"))
+        End Using
+    End Sub
+
+    ''' <summary>Aids splits a pending draw between two players, the larger half to the player who set it.</summary>
+    <Fact> Public Sub AidsSplitsAPendingDrawInTwo()
+        Using g As New Game
+            For Each affected In {7, 9}
+                g.Table(2, Enumerable.Range(20, 10).ToArray(), {13}, {34})
+                g("affected") = affected
+                g("drawcount") = 3
+                g("lastplayer") = 1
+                g("nextplayer") = 1
+                g.Run("aids", 0)
+                Assert.Equal({2, 3}, g.Count.Take(2))
+            Next
         End Using
     End Sub
 
