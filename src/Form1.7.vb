@@ -481,7 +481,6 @@ Partial Public Class Form1
             If rcount > gcount Then currentcolor = "R"
             If ycount > rcount And ycount > gcount Then currentcolor = "Y"
             If bcount > ycount And bcount > rcount And bcount > gcount Then currentcolor = "B"
-            If gcount > bcount And gcount > ycount And gcount > rcount Then currentcolor = "G"
         End If
 
         If movebackflag = 1 Then currentplayer = -1
