@@ -1,4 +1,3 @@
-Imports System.Drawing.CopyPixelOperation, Microsoft.Win32, system.net.sockets, system.string, system.random, system.Data
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -1,5 +1,4 @@
 Option Strict On
-Imports System.IO.IsolatedStorage
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
     ''' <summary>

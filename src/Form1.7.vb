@@ -1,5 +1,4 @@
 Option Explicit On 
-Imports System.Data.OleDb
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
