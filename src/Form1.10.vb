@@ -1,13 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
-#Region "Windows Form Designer generated code"
-
-#End Region
-
-#Region "Variables"
-
-#End Region
 
 #Region "Misc Subs"
 

@@ -1,5 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
 #Region " Windows Form Designer generated code "
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()

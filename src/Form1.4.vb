@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class Form1
-	Inherits System.Windows.Forms.Form
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim x As Integer
         ' Slots 0 to 252 hold card IDs. deal_cards reads monte(253) as the last index in use and

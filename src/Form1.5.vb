@@ -1,5 +1,4 @@
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Animates the card picture from (fromx, fromy) to (tox, toy) in 10-pixel steps on each axis.

@@ -1,6 +1,5 @@
 Option Strict On
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
     ''' <summary>
     ''' This house-rule preset turns on both stacking options and NoMad, turns off the launch,
     ''' switcher and dump options, and sets NoMad enabled again.

@@ -1,17 +1,6 @@
 Option Explicit On 
 
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-
-#Region "The deals"
-
-#End Region
-
-#Region " Controls "
-
-
-#End Region
-
 
     ''' <summary>
     ''' Shows seat towho's cards from hand position index onward: seven for seat 0 and five for a

@@ -1,9 +1,6 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
-#Region "Global Vars"
-#End Region
     ''' <summary>
     ''' Player 0 is the human and 1 to 6 are computers; a negative current player means no turn is
     ''' active, so nothing is swapped.
@@ -446,8 +443,5 @@ Partial Public Class Form1
                 chat("jchat", "Muncha Buncha, eh..")
         End Select
     End Sub
-#Region " Windows Form Designer generated code "
-
-#End Region
 
 End Class

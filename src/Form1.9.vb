@@ -1,12 +1,5 @@
 Partial Public Class Form1
 
-#Region " Windows Form Designer generated code "
-
-    Inherits System.Windows.Forms.Form
-
-#End Region
-
-
 #Region "Sort Cards"
     ''' <summary>
     ''' Reorders the cards of player who according to how. Slots hold deck indexes, and -1 marks
