@@ -419,7 +419,7 @@ Partial Public Class Form1
     Sub Shuffle_Cards()
         MsgBox("Time To Shuffle", 0, "Shuffler")
 
-        Dim x, y, z, zz, num, i As Integer
+        Dim x, y, z, zz, num As Integer
         Dim tTime As Date
         'shuffle cards code.
         If totalcards(7) > 1 Then
@@ -461,7 +461,7 @@ Partial Public Class Form1
     End Sub
 
     Sub recycle_deck()
-        Dim x, y, z As Integer
+        Dim x, z As Integer
         totalcards(8) = 0
 
         ' This reads the top discard. That card stays face up as the only discard.

@@ -216,7 +216,7 @@ Partial Public Class Form1
     Private Function isplayable(ByVal who As Integer, ByVal index As Integer) As Boolean
 
         Dim color As Char
-        Dim cardnum, find_num, find_id As Integer
+        Dim cardnum, find_num As Integer
         Dim cardid As Integer
 
 
@@ -226,7 +226,6 @@ Partial Public Class Form1
         cardnum = deck(cardid).cNum
 
         find_num = deck(hands(7, totalcards(7) - 1)).cNum
-        find_id = deck(cardid).cID
 
         ' While an effect is pending, card ids 185, 188 and 189 can always answer it.
         If affected > 0 And cardid = 185 Then Return 1
@@ -362,7 +361,6 @@ Partial Public Class Form1
     Private Sub movecard(ByVal fromwho As Integer, ByVal frompos As Integer, ByVal towho As Integer, ByVal topos As Integer, ByVal active As Integer)
         Dim nextcolor As Char
         Dim x, y As Integer
-        Dim hand(250) As Integer
         Dim discarded As Integer
         Dim checkturn As Integer
 

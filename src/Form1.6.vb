@@ -318,7 +318,6 @@ Partial Public Class Form1
     Private Sub card_draw(ByVal towho As Integer, ByVal index As Integer)
 
         Dim x As Integer
-        Dim y As Integer
         ' Slot k (counting from 1) is shown only when the hand holds at least k cards. For
         ' example, 3 cards gives x = 2 and shows P1 to P3. x is the last position in the whole
         ' hand, not in the window.
@@ -637,9 +636,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub cardupdate(ByVal towho As Integer)
         Dim index As Integer
-        Dim x As Integer
         Dim y As Integer
-        Dim z As Integer
 
         index = totalcards(towho)   ' get total cards so can determine start index
 

@@ -716,7 +716,6 @@ Partial Public Class Form1
         Dim highc As Integer
         Dim madseldialog As Form3
         Dim holder As String
-        Dim sayit As String
 
         If currentplayer > -1 Then
             ' Runs when MenuNoMad is unchecked, or when howmanyplayers() returns more than 3 even
@@ -772,10 +771,9 @@ Partial Public Class Form1
                     Case 6 : chat("jchat", "you're gone eh..")
                 End Select
 
-                sayit = holder
                 ' The target is matched by display name, so these strings must match computers and
                 ' playername. playername is tested first.
-                Select Case sayit
+                Select Case holder
                     Case playername : PlayersIn(0) = 1
                     Case "Grigorian" : PlayersIn(1) = 1
                     Case "Destiny" : PlayersIn(2) = 1

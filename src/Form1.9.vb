@@ -788,7 +788,6 @@ Partial Public Class Form1
             Dim siz(250) As Integer
             Dim count1 As Integer
             Dim count9 As Integer, count2 As Integer, count3 As Integer, count4 As Integer, count5 As Integer
-            Dim siz1 As Integer
             Dim pos As Integer
             Dim c0 As Integer, c6 As Integer
 
@@ -810,10 +809,8 @@ Partial Public Class Form1
 
 
             'Seperate hand from Red, Blue, Yellow, Green and Wild cards
-            siz1 = totalcards(0) - 1
-
             ' Only slots 0 to totalcards(0)-1 are read, so all of those slots must hold cards.
-            For count1 = 0 To siz1
+            For count1 = 0 To totalcards(0) - 1
                 ' Indexes of 180 and above go to the wild list without looking at their color.
                 If hands(0, count1) < 180 Then
                     If deck(hands(0, count1)).cColor = "Red" Then
