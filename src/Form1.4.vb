@@ -561,25 +561,25 @@ Partial Public Class Form1
         DISCARD.Image = Me.ImageList2.Images.Item(169)
         DISCARD.Visible = True
         drawcard(7, 1, -2)
-        If CStr(currentcolor) = "W" Then
+        If currentcolor = "W" Then
             ' Rnd() * 4 rounds to 0 through 4. Values 0 and 4 each cover half a unit and both fall
             ' to Red, so each colour has about a one in four chance.
             x = Rnd() * 4
             Select Case x
                 Case 1
-                    currentcolor = CChar("B")
+                    currentcolor = "B"c
                     Me.DCColor.Text = "Blue"
 
                 Case 2
-                    currentcolor = CChar("G")
+                    currentcolor = "G"c
                     Me.DCColor.Text = "Green"
 
                 Case 3
-                    currentcolor = CChar("Y")
+                    currentcolor = "Y"c
                     Me.DCColor.Text = "Yellow"
 
                 Case Else
-                    currentcolor = CChar("R")
+                    currentcolor = "R"c
                     Me.DCColor.Text = "Red"
 
             End Select

@@ -62,11 +62,11 @@ Partial Public Class Form1
         ' Only a human target is asked. Declining leaves the value at 1 or 2, which still lets the
         ' swap go ahead.
         If fucked = 1 And changewho = 0 Then
-            toocard = MsgBox(response & " is trying to change hands with you. Do you wish to use your Fucker?", CInt(vbYesNo), "Hand Switcher")
+            toocard = MsgBox(response & " is trying to change hands with you. Do you wish to use your Fucker?", vbYesNo, "Hand Switcher")
             If toocard = vbYes Then fucked = 3
         End If
         If fucked = 2 And changewho = 0 Then
-            toocard = MsgBox(response & " is trying to change hands with you. Do you wish to use your Holy Defender?", CInt(vbYesNo), "Hand Switcher")
+            toocard = MsgBox(response & " is trying to change hands with you. Do you wish to use your Holy Defender?", vbYesNo, "Hand Switcher")
             If toocard = vbYes Then fucked = 4
         End If
         Dim temphand() As Integer
