@@ -645,64 +645,55 @@ Partial Public Class Form1
         Dim num1, num2, num3 As Integer
         num1 = Date.Now.Millisecond
         num3 = 0
-        Do
-            Do While num3 < chatdelay
-                ' DoEvents keeps the form painting, but other events such as menu clicks can also
-                ' run during the wait.
-                Application.DoEvents()
-                num2 = Date.Now.Millisecond
-                ' Elapsed time is counted from the Millisecond field, which runs from 0 to 999.
-                ' When it wraps, only the new reading is added: 990 followed by 5 adds 5.
-                If num1 <> num2 Then
-                    If num2 < num1 Then
-                        num3 = num3 + num2
-                    Else
-                        num3 = num3 + (num2 - num1)
-                    End If
-                    num1 = Date.Now.Millisecond
+        Do While num3 < chatdelay
+            ' DoEvents keeps the form painting, but other events such as menu clicks can also
+            ' run during the wait.
+            Application.DoEvents()
+            num2 = Date.Now.Millisecond
+            ' Elapsed time is counted from the Millisecond field, which runs from 0 to 999.
+            ' When it wraps, only the new reading is added: 990 followed by 5 adds 5.
+            If num1 <> num2 Then
+                If num2 < num1 Then
+                    num3 = num3 + num2
+                Else
+                    num3 = num3 + (num2 - num1)
                 End If
-            Loop
-            Exit Do
+                num1 = Date.Now.Millisecond
+            End If
         Loop
     End Sub
     Private Sub draw_pile_delay()
         Dim num1, num2, num3 As Integer
         num1 = Date.Now.Millisecond
         num3 = 0
-        Do
-            Do While num3 < drawdelay
-                Application.DoEvents()
-                num2 = Date.Now.Millisecond
-                If num1 <> num2 Then
-                    If num2 < num1 Then
-                        num3 = num3 + num2
-                    Else
-                        num3 = num3 + (num2 - num1)
-                    End If
-                    num1 = Date.Now.Millisecond
+        Do While num3 < drawdelay
+            Application.DoEvents()
+            num2 = Date.Now.Millisecond
+            If num1 <> num2 Then
+                If num2 < num1 Then
+                    num3 = num3 + num2
+                Else
+                    num3 = num3 + (num2 - num1)
                 End If
-            Loop
-            Exit Do
+                num1 = Date.Now.Millisecond
+            End If
         Loop
     End Sub
     Private Sub Game_delayer()
         Dim num1, num2, num3 As Integer
         num1 = Date.Now.Millisecond
         num3 = 0
-        Do
-            Do While num3 < gamedelayer
-                Application.DoEvents()
-                num2 = Date.Now.Millisecond
-                If num1 <> num2 Then
-                    If num2 < num1 Then
-                        num3 = num3 + num2
-                    Else
-                        num3 = num3 + (num2 - num1)
-                    End If
-                    num1 = Date.Now.Millisecond
+        Do While num3 < gamedelayer
+            Application.DoEvents()
+            num2 = Date.Now.Millisecond
+            If num1 <> num2 Then
+                If num2 < num1 Then
+                    num3 = num3 + num2
+                Else
+                    num3 = num3 + (num2 - num1)
                 End If
-            Loop
-            Exit Do
+                num1 = Date.Now.Millisecond
+            End If
         Loop
     End Sub
     ''' <summary>
