@@ -209,43 +209,42 @@ Partial Public Class Form1
         Next x
         ' Rnd() * 8 is rounded to a whole step from 0 to 8 px. Over the 150 frames below, a card
         ' can drift up to 1200 px before it is hidden.
-        Dim dCINTP1x As Int32 = Rnd() * 8
-        Dim dCINTP1y As Int32 = Rnd() * 8
-        Dim dCINTP2x As Int32 = Rnd() * 8
-        Dim dCINTP2y As Int32 = Rnd() * 8
+        Dim drift1x As Int32 = Rnd() * 8
+        Dim drift1y As Int32 = Rnd() * 8
+        Dim drift2x As Int32 = Rnd() * 8
+        Dim drift2y As Int32 = Rnd() * 8
         ' Assigning a Single to an Int32 rounds it to the nearest whole number, so Rnd() * 2 gives
         ' 0, 1 or 2. Case 1 covers Rnd() from 0.25 to 0.75, so it is picked about half the time.
         x = Rnd() * 2
         Select Case x
             Case 1
-                ' Subtracting the value from itself twice negates it, so 5 - 5 - 5 gives -5. This
-                ' makes the step negative.
-                dCINTP1x = dCINTP1x - dCINTP1x - dCINTP1x
+                ' This makes the step negative.
+                drift1x = -drift1x
         End Select
         x = Rnd() * 2
         Select Case x
             Case 1
-                dCINTP1y = dCINTP1y - dCINTP1y - dCINTP1y
+                drift1y = -drift1y
         End Select
         x = Rnd() * 2
         Select Case x
             Case 1
-                dCINTP2x = dCINTP2x - dCINTP2x - dCINTP2x
+                drift2x = -drift2x
         End Select
         x = Rnd() * 2
         Select Case x
             Case 1
-                dCINTP2y = dCINTP2y - dCINTP2y - dCINTP2y
+                drift2y = -drift2y
         End Select
         For x = 1 To 150
-            P1.Left += dCINTP1x
-            P1.Top += dCINTP1x
-            P2.Left += dCINTP1y
-            P2.Top += dCINTP1y
-            P3.Left += dCINTP1x
-            P3.Top += dCINTP1y
-            P4.Left += dCINTP1y
-            P4.Top += dCINTP1x
+            P1.Left += drift1x
+            P1.Top += drift1x
+            P2.Left += drift1y
+            P2.Top += drift1y
+            P3.Left += drift1x
+            P3.Top += drift1y
+            P4.Left += drift1y
+            P4.Top += drift1x
         Next x
         ' Hide the cards and put them back at their row 64 px apart at Top 544, with the same
         ' images, ready for the next game.

@@ -76,7 +76,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub P3_doubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles P3.DoubleClick
+    Private Sub P3_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles P3.DoubleClick
         If totalcards(0) < 5 Then
             player_attempt(hands(0, 2), 2)
 
@@ -106,7 +106,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub P6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles P6.DoubleClick
+    Private Sub P6_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles P6.DoubleClick
         If totalcards(0) < 5 Then
             player_attempt(hands(0, 5), 5)
 
@@ -116,7 +116,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub P7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles P7.DoubleClick
+    Private Sub P7_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles P7.DoubleClick
         If totalcards(0) < 5 Then
             player_attempt(hands(0, 6), 6)
 

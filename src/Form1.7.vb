@@ -443,10 +443,10 @@ Partial Public Class Form1
         End If
 
         If currentplayer = 0 Then
-            Dim madward As New Form2
-            madward.ShowDialog()
-            currentcolor = madward.color
-            madward.Dispose()
+            Dim colorpicker As New Form2
+            colorpicker.ShowDialog()
+            currentcolor = colorpicker.color
+            colorpicker.Dispose()
         Else
             ' Only a cColor of exactly "Red", "Yellow", "Green" or "Blue" is counted. Every
             ' position up to totalcards must hold a card id, since the id indexes deck.

@@ -194,17 +194,17 @@ Partial Public Class Form1
         Dim winner As Integer
         Dim response As String
         Dim fucked As Integer
-        Dim Myglassess As New Form3
+        Dim Myglass As New Form3
         If currentplayer = 0 Then
             For player = 0 To 6
-                If player <> currentplayer Then If PlayersIn(player) > 1 Then Myglassess.ListBox1.Items.Add(computers(player))
+                If player <> currentplayer Then If PlayersIn(player) > 1 Then Myglass.ListBox1.Items.Add(computers(player))
             Next player
-            Myglassess.Text = "Vissions"
-            Myglassess.Button1.Text = "Reveal"
-            Myglassess.ListBox1.SelectedIndex = 0
+            Myglass.Text = "Vissions"
+            Myglass.Button1.Text = "Reveal"
+            Myglass.ListBox1.SelectedIndex = 0
 
-            Myglassess.ShowDialog()
-            response = CStr(Myglassess.ListBox1.SelectedItem)
+            Myglass.ShowDialog()
+            response = CStr(Myglass.ListBox1.SelectedItem)
             Select Case response
                 Case "Grigorian"
                     winner = 1

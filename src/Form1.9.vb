@@ -782,29 +782,28 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub sortplayerhand()
         If PlayersIn(0) > 1 And totalcards(0) > 0 Then
-            ' c1 holds Red, c2 Blue, siz Yellow and c4 Green. wild takes the Wild-colored
-            ' cards and every index of 180 or more.
-            Dim c1(250) As Integer, c2(250) As Integer, wild(250) As Integer, c4(250) As Integer
-            Dim siz(250) As Integer
+            ' wild takes the Wild-colored cards and every index of 180 or more.
+            Dim reds(250) As Integer, blues(250) As Integer, wild(250) As Integer, greens(250) As Integer
+            Dim yellows(250) As Integer
             Dim count1 As Integer
-            Dim count9 As Integer, count2 As Integer, count3 As Integer, count4 As Integer, count5 As Integer
+            Dim count9 As Integer, redcount As Integer, bluecount As Integer, yellowcount As Integer, greencount As Integer
             Dim pos As Integer
             Dim c0 As Integer, c6 As Integer
 
-            count2 = 0
-            count3 = 0
-            count4 = 0
-            count5 = 0
+            redcount = 0
+            bluecount = 0
+            yellowcount = 0
+            greencount = 0
             pos = 0
 
-            ' Each list starts filled with -1. count2, count3, count4, count5 and pos track
-            ' how many entries each list holds.
+            ' Each list starts filled with -1. redcount, bluecount, yellowcount, greencount and pos
+            ' track how many entries each list holds.
             For count9 = 0 To 250
-                c1(count9) = -1
-                c2(count9) = -1
+                reds(count9) = -1
+                blues(count9) = -1
                 wild(count9) = -1
-                c4(count9) = -1
-                siz(count9) = -1
+                greens(count9) = -1
+                yellows(count9) = -1
             Next count9
 
 
@@ -814,23 +813,23 @@ Partial Public Class Form1
                 ' Indexes of 180 and above go to the wild list without looking at their color.
                 If hands(0, count1) < 180 Then
                     If deck(hands(0, count1)).cColor = "Red" Then
-                        c1(count2) = hands(0, count1)
-                        count2 = count2 + 1
+                        reds(redcount) = hands(0, count1)
+                        redcount = redcount + 1
                     End If
                     ' Each color test stands alone, and a card has a single cColor, so it
                     ' lands in at most one list. A card under 180 whose color is none of the
                     ' five lands in no list and is not placed back.
                     If deck(hands(0, count1)).cColor = "Blue" Then
-                        c2(count3) = hands(0, count1)
-                        count3 = count3 + 1
+                        blues(bluecount) = hands(0, count1)
+                        bluecount = bluecount + 1
                     End If
                     If deck(hands(0, count1)).cColor = "Yellow" Then
-                        siz(count4) = hands(0, count1)
-                        count4 = count4 + 1
+                        yellows(yellowcount) = hands(0, count1)
+                        yellowcount = yellowcount + 1
                     End If
                     If deck(hands(0, count1)).cColor = "Green" Then
-                        c4(count5) = hands(0, count1)
-                        count5 = count5 + 1
+                        greens(greencount) = hands(0, count1)
+                        greencount = greencount + 1
                     End If
                     If deck(hands(0, count1)).cColor = "Wild" Then
                         wild(pos) = hands(0, count1)
@@ -866,67 +865,67 @@ Partial Public Class Form1
             ' equal cNum keep the order in which they entered the list. Example: Red cNums 3,
             ' 112, 7, 3 end up as 112, 7, 3, 3.
             For c0 = 132 To 80 Step -1
-                For c6 = 0 To count2 - 1
-                    If deck(c1(c6)).cNum = c0 Then
-                        hands(0, count1) = c1(c6)
+                For c6 = 0 To redcount - 1
+                    If deck(reds(c6)).cNum = c0 Then
+                        hands(0, count1) = reds(c6)
                         count1 = count1 + 1
                     End If
                 Next c6
             Next c0
             For c0 = 9 To 0 Step -1
-                For c6 = 0 To count2 - 1
-                    If deck(c1(c6)).cNum = c0 Then
-                        hands(0, count1) = c1(c6)
+                For c6 = 0 To redcount - 1
+                    If deck(reds(c6)).cNum = c0 Then
+                        hands(0, count1) = reds(c6)
                         count1 = count1 + 1
                     End If
                 Next c6
             Next c0
             For c0 = 132 To 80 Step -1
-                For c6 = 0 To count3 - 1
-                    If deck(c2(c6)).cNum = c0 Then
-                        hands(0, count1) = c2(c6)
+                For c6 = 0 To bluecount - 1
+                    If deck(blues(c6)).cNum = c0 Then
+                        hands(0, count1) = blues(c6)
                         count1 = count1 + 1
                     End If
                 Next c6
             Next c0
             For c0 = 9 To 0 Step -1
-                For c6 = 0 To count3 - 1
-                    If deck(c2(c6)).cNum = c0 Then
-                        hands(0, count1) = c2(c6)
+                For c6 = 0 To bluecount - 1
+                    If deck(blues(c6)).cNum = c0 Then
+                        hands(0, count1) = blues(c6)
                         count1 = count1 + 1
                     End If
                 Next c6
             Next c0
             For c0 = 132 To 80 Step -1
-                For c6 = 0 To count5 - 1
-                    If deck(c4(c6)).cNum = c0 Then
-                        hands(0, count1) = c4(c6)
+                For c6 = 0 To greencount - 1
+                    If deck(greens(c6)).cNum = c0 Then
+                        hands(0, count1) = greens(c6)
                         count1 = count1 + 1
                     End If
                 Next c6
             Next c0
             For c0 = 9 To 0 Step -1
-                For c6 = 0 To count5 - 1
-                    If deck(c4(c6)).cNum = c0 Then
-                        hands(0, count1) = c4(c6)
+                For c6 = 0 To greencount - 1
+                    If deck(greens(c6)).cNum = c0 Then
+                        hands(0, count1) = greens(c6)
                         count1 = count1 + 1
                     End If
                 Next c6
             Next c0
 
-            ' siz is the Yellow list, and it is placed last, after Green.
+            ' Yellow is placed last, after Green.
             For c0 = 132 To 80 Step -1
-                For c6 = 0 To count4 - 1
-                    If deck(siz(c6)).cNum = c0 Then
-                        hands(0, count1) = siz(c6)
+                For c6 = 0 To yellowcount - 1
+                    If deck(yellows(c6)).cNum = c0 Then
+                        hands(0, count1) = yellows(c6)
                         count1 = count1 + 1
                     End If
                 Next c6
             Next c0
             For c0 = 9 To 0 Step -1
-                For c6 = 0 To count4 - 1
-                    If deck(siz(c6)).cNum = c0 Then
-                        hands(0, count1) = siz(c6)
+                For c6 = 0 To yellowcount - 1
+                    If deck(yellows(c6)).cNum = c0 Then
+                        hands(0, count1) = yellows(c6)
                         count1 = count1 + 1
                     End If
                 Next c6
